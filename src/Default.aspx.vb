@@ -120,13 +120,13 @@ Partial Class FrontDesk_Default
             End If
 
             If cmbOccupation.Value.Trim.Length > 0 Then
-                sql = sql & " patient.OC_CODE = '" & cmbOccupation.Value.Trim.Replace("'", "''") & "' "
+                sql = sql & " patient.OC_CODE = '" & cmbOccupation.Value.Trim.Replace("'", "''") & "' AND "
             End If
             If cmbRefHospital.Value.Trim.Length > 0 Then
-                sql = sql & " VISITDETL.VSC_REFREQHOCODE = '" & cmbRefHospital.Value.Trim.Replace("'", "''") & "' "
+                sql = sql & " VISITDETL.VSC_REFREQHOCODE = '" & cmbRefHospital.Value.Trim.Replace("'", "''") & "' AND "
             End If
             If cmbRefDcotor.Value.Trim.Length > 0 Then
-                sql = sql & " VISITDETL.VSC_REFREQDOCODE = '" & cmbRefDcotor.Value.Trim.Replace("'", "''") & "' "
+                sql = sql & " VISITDETL.VSC_REFREQDOCODE = '" & cmbRefDcotor.Value.Trim.Replace("'", "''") & "' AND "
             End If
 
             sql = sql.Trim

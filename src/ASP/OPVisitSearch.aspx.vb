@@ -56,7 +56,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlScriptManger1() As ScriptManager
         Dim ctrl As ScriptManager = New ScriptManager()
-        Me.ScriptManger1 = ctrl
+        MyBase.ScriptManger1 = ctrl
         ctrl.ID = "ScriptManger1"
         Return ctrl
     End Function
@@ -72,7 +72,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlUpdateProgess1() As UpdateProgress
         Dim ctrl As UpdateProgress = New UpdateProgress()
-        Me.UpdateProgess1 = ctrl
+        MyBase.UpdateProgess1 = ctrl
         ' The template is built lazily through the delegate, so the "Processing" markup exists
         ' only when the progress control instantiates it.
         ctrl.ProgressTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControl__control2))
@@ -83,7 +83,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlhidHeight() As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
-        Me.hidHeight = ctrl
+        MyBase.hidHeight = ctrl
         ' The type attribute is set explicitly so the rendered input carries type="hidden" exactly
         ' as written in the markup.
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
@@ -94,7 +94,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControltxtPatientID() As HtmlInputText
         Dim ctrl As HtmlInputText = New HtmlInputText()
-        Me.txtPatientID = ctrl
+        MyBase.txtPatientID = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "text")
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "input_single")
         CType(ctrl, IAttributeAccessor).SetAttribute("pasteable", "")
@@ -110,7 +110,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControltxtPatientName() As HtmlInputText
         Dim ctrl As HtmlInputText = New HtmlInputText()
-        Me.txtPatientName = ctrl
+        MyBase.txtPatientName = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "text")
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "input_single")
         CType(ctrl, IAttributeAccessor).SetAttribute("pasteable", "")
@@ -124,7 +124,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControltxtFrmVisit() As HtmlInputText
         Dim ctrl As HtmlInputText = New HtmlInputText()
-        Me.txtFrmVisit = ctrl
+        MyBase.txtFrmVisit = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "text")
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "input_single Mandatory")
         ctrl.Name = "txtFrmVisit"
@@ -140,7 +140,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControltxtMobile() As HtmlInputText
         Dim ctrl As HtmlInputText = New HtmlInputText()
-        Me.txtMobile = ctrl
+        MyBase.txtMobile = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "text")
         CType(ctrl, IAttributeAccessor).SetAttribute("pasteable", "")
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "input_single")
@@ -157,7 +157,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlcmbSalutation() As HtmlSelect
         Dim ctrl As HtmlSelect = New HtmlSelect()
-        Me.cmbSalutation = ctrl
+        MyBase.cmbSalutation = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "input_single2 W93")
         ctrl.ID = "cmbSalutation"
         ctrl.Name = "cmbSalutation"
@@ -168,7 +168,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlcmbPatientType() As HtmlSelect
         Dim ctrl As HtmlSelect = New HtmlSelect()
-        Me.cmbPatientType = ctrl
+        MyBase.cmbPatientType = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "input_single2 W93")
         ctrl.ID = "cmbPatientType"
         ctrl.Name = "cmbPatientType"
@@ -179,7 +179,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControltxtToVisit() As HtmlInputText
         Dim ctrl As HtmlInputText = New HtmlInputText()
-        Me.txtToVisit = ctrl
+        MyBase.txtToVisit = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "text")
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "input_single Mandatory")
         ctrl.Name = "txtToVisit"
@@ -194,7 +194,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControltxtPhone() As HtmlInputText
         Dim ctrl As HtmlInputText = New HtmlInputText()
-        Me.txtPhone = ctrl
+        MyBase.txtPhone = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "text")
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "input_single")
         CType(ctrl, IAttributeAccessor).SetAttribute("pasteable", "")
@@ -209,7 +209,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlcmbSpeciality() As HtmlSelect
         Dim ctrl As HtmlSelect = New HtmlSelect()
-        Me.cmbSpeciality = ctrl
+        MyBase.cmbSpeciality = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "input_single2 W93")
         ctrl.ID = "cmbSpeciality"
         ctrl.Name = "cmbSpeciality"
@@ -220,7 +220,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlcmbOccupation() As HtmlSelect
         Dim ctrl As HtmlSelect = New HtmlSelect()
-        Me.cmbOccupation = ctrl
+        MyBase.cmbOccupation = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "input_single2  W93")
         ctrl.Name = "cmbOccupation"
         ctrl.ID = "cmbOccupation"
@@ -231,7 +231,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlcmbOrganization() As HtmlSelect
         Dim ctrl As HtmlSelect = New HtmlSelect()
-        Me.cmbOrganization = ctrl
+        MyBase.cmbOrganization = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "input_single2  W93")
         ctrl.Name = "cmbOrganization"
         ctrl.ID = "cmbOrganization"
@@ -242,7 +242,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlcmbDoctor() As HtmlSelect
         Dim ctrl As HtmlSelect = New HtmlSelect()
-        Me.cmbDoctor = ctrl
+        MyBase.cmbDoctor = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "input_single2  W93")
         ctrl.Name = "cmbDoctor"
         ctrl.ID = "cmbDoctor"
@@ -253,7 +253,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlcmbRefHospital() As HtmlSelect
         Dim ctrl As HtmlSelect = New HtmlSelect()
-        Me.cmbRefHospital = ctrl
+        MyBase.cmbRefHospital = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "input_single2  W93")
         ctrl.Name = "cmbRefHospital"
         ctrl.ID = "cmbRefHospital"
@@ -264,7 +264,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlcmbRefDcotor() As HtmlSelect
         Dim ctrl As HtmlSelect = New HtmlSelect()
-        Me.cmbRefDcotor = ctrl
+        MyBase.cmbRefDcotor = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "input_single2  W93")
         ctrl.Name = "cmbRefDcotor"
         ctrl.ID = "cmbRefDcotor"
@@ -275,7 +275,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlchkNewVisit() As HtmlInputCheckBox
         Dim ctrl As HtmlInputCheckBox = New HtmlInputCheckBox()
-        Me.chkNewVisit = ctrl
+        MyBase.chkNewVisit = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "checkbox")
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "NewButton")
         ' Both visit-type boxes start checked. An unchecked box posts nothing, so after a postback
@@ -294,7 +294,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlchkReVisit() As HtmlInputCheckBox
         Dim ctrl As HtmlInputCheckBox = New HtmlInputCheckBox()
-        Me.chkReVisit = ctrl
+        MyBase.chkReVisit = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "checkbox")
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "NewButton")
         ctrl.Checked = True
@@ -310,7 +310,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlbtnPatientSearch() As Button
         Dim ctrl As Button = New Button()
-        Me.btnPatientSearch = ctrl
+        MyBase.btnPatientSearch = ctrl
         ' The skin is applied before the properties below are set, so the explicit CssClass, Text
         ' and style set afterwards override anything the skin supplies.
         ctrl.ApplyStyleSheetSkin(Me)
@@ -331,7 +331,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlbtnClear() As HtmlInputButton
         Dim ctrl As HtmlInputButton = New HtmlInputButton()
-        Me.btnClear = ctrl
+        MyBase.btnClear = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "button")
         ctrl.ID = "btnClear"
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "NewButton")
@@ -349,7 +349,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
         ' Builds the filter panel. Children are added in render order, so the sequence of
         ' AddParsedSubObject calls is the on-screen order of the fields.
         Dim ctrl As HtmlGenericControl = New HtmlGenericControl("div")
-        Me.PatientSearch = ctrl
+        MyBase.PatientSearch = ctrl
         ctrl.TemplateControl = Me
         ctrl.ID = "PatientSearch"
         CType(ctrl, IAttributeAccessor).SetAttribute("style", "color: #000; height: 100%; width: 100%;" & vbCrLf & "                    box-sizing: border-box; padding: 8px; margin-top: -20px;")
@@ -923,7 +923,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlgrdPatients() As GridView
         Dim ctrl As GridView = New GridView()
-        Me.grdPatients = ctrl
+        MyBase.grdPatients = ctrl
         ctrl.ApplyStyleSheetSkin(Me)
         ctrl.ID = "grdPatients"
         ctrl.CssClass = "CommonTable dataTable grdPatient"
@@ -950,7 +950,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlSearchListDiv() As HtmlGenericControl
         Dim ctrl As HtmlGenericControl = New HtmlGenericControl("div")
-        Me.SearchListDiv = ctrl
+        MyBase.SearchListDiv = ctrl
         ctrl.TemplateControl = Me
         ctrl.ID = "SearchListDiv"
         CType(ctrl, IAttributeAccessor).SetAttribute("style", "height: 93%; margin: 0px; padding: 0px;" & vbCrLf & "                    box-sizing: border-box;")
@@ -967,7 +967,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlbtnClose() As HtmlGenericControl
         Dim ctrl As HtmlGenericControl = New HtmlGenericControl("div")
-        Me.btnClose = ctrl
+        MyBase.btnClose = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("style", "float: right;")
         ctrl.ID = "btnClose"
@@ -981,7 +981,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlptvisitDate() As HtmlInputCheckBox
         Dim ctrl As HtmlInputCheckBox = New HtmlInputCheckBox()
-        Me.ptvisitDate = ctrl
+        MyBase.ptvisitDate = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "checkbox")
         ctrl.ID = "ptvisitDate"
@@ -998,7 +998,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlptDoctor() As HtmlInputCheckBox
         Dim ctrl As HtmlInputCheckBox = New HtmlInputCheckBox()
-        Me.ptDoctor = ctrl
+        MyBase.ptDoctor = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "checkbox")
         ctrl.ID = "ptDoctor"
@@ -1010,7 +1010,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlptid() As HtmlInputCheckBox
         Dim ctrl As HtmlInputCheckBox = New HtmlInputCheckBox()
-        Me.ptid = ctrl
+        MyBase.ptid = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "checkbox")
         ctrl.ID = "ptid"
@@ -1022,7 +1022,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlptName() As HtmlInputCheckBox
         Dim ctrl As HtmlInputCheckBox = New HtmlInputCheckBox()
-        Me.ptName = ctrl
+        MyBase.ptName = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "checkbox")
         ctrl.ID = "ptName"
@@ -1034,7 +1034,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlptGender() As HtmlInputCheckBox
         Dim ctrl As HtmlInputCheckBox = New HtmlInputCheckBox()
-        Me.ptGender = ctrl
+        MyBase.ptGender = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "checkbox")
         ctrl.ID = "ptGender"
@@ -1046,7 +1046,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlptAge() As HtmlInputCheckBox
         Dim ctrl As HtmlInputCheckBox = New HtmlInputCheckBox()
-        Me.ptAge = ctrl
+        MyBase.ptAge = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "checkbox")
         ctrl.ID = "ptAge"
@@ -1058,7 +1058,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlptPolicy() As HtmlInputCheckBox
         Dim ctrl As HtmlInputCheckBox = New HtmlInputCheckBox()
-        Me.ptPolicy = ctrl
+        MyBase.ptPolicy = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "checkbox")
         ctrl.ID = "ptPolicy"
@@ -1070,7 +1070,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlptPoPeriod() As HtmlInputCheckBox
         Dim ctrl As HtmlInputCheckBox = New HtmlInputCheckBox()
-        Me.ptPoPeriod = ctrl
+        MyBase.ptPoPeriod = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "checkbox")
         ctrl.ID = "ptPoPeriod"
@@ -1082,7 +1082,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlptPhone() As HtmlInputCheckBox
         Dim ctrl As HtmlInputCheckBox = New HtmlInputCheckBox()
-        Me.ptPhone = ctrl
+        MyBase.ptPhone = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "checkbox")
         ' Left unchecked to match the hidden Phone Number column. The same holds for mobile,
@@ -1096,7 +1096,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlptMobile() As HtmlInputCheckBox
         Dim ctrl As HtmlInputCheckBox = New HtmlInputCheckBox()
-        Me.ptMobile = ctrl
+        MyBase.ptMobile = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "checkbox")
         ctrl.ID = "ptMobile"
@@ -1107,7 +1107,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlptEId() As HtmlInputCheckBox
         Dim ctrl As HtmlInputCheckBox = New HtmlInputCheckBox()
-        Me.ptEId = ctrl
+        MyBase.ptEId = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "checkbox")
         ctrl.ID = "ptEId"
@@ -1118,7 +1118,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlptOccu() As HtmlInputCheckBox
         Dim ctrl As HtmlInputCheckBox = New HtmlInputCheckBox()
-        Me.ptOccu = ctrl
+        MyBase.ptOccu = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "checkbox")
         ctrl.ID = "ptOccu"
@@ -1129,7 +1129,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlptInsur() As HtmlInputCheckBox
         Dim ctrl As HtmlInputCheckBox = New HtmlInputCheckBox()
-        Me.ptInsur = ctrl
+        MyBase.ptInsur = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "checkbox")
         ctrl.ID = "ptInsur"
@@ -1140,7 +1140,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlptAORD() As HtmlInputCheckBox
         Dim ctrl As HtmlInputCheckBox = New HtmlInputCheckBox()
-        Me.ptAORD = ctrl
+        MyBase.ptAORD = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "checkbox")
         ctrl.ID = "ptAORD"
@@ -1151,7 +1151,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlptToken() As HtmlInputCheckBox
         Dim ctrl As HtmlInputCheckBox = New HtmlInputCheckBox()
-        Me.ptToken = ctrl
+        MyBase.ptToken = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "checkbox")
         ctrl.ID = "ptToken"
@@ -1163,7 +1163,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlptApTime() As HtmlInputCheckBox
         Dim ctrl As HtmlInputCheckBox = New HtmlInputCheckBox()
-        Me.ptApTime = ctrl
+        MyBase.ptApTime = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "checkbox")
         ctrl.ID = "ptApTime"
@@ -1174,7 +1174,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlptEmail() As HtmlInputCheckBox
         Dim ctrl As HtmlInputCheckBox = New HtmlInputCheckBox()
-        Me.ptEmail = ctrl
+        MyBase.ptEmail = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "checkbox")
         ctrl.ID = "ptEmail"
@@ -1185,7 +1185,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlchkGuardian() As HtmlInputCheckBox
         Dim ctrl As HtmlInputCheckBox = New HtmlInputCheckBox()
-        Me.chkGuardian = ctrl
+        MyBase.chkGuardian = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "checkbox")
         ctrl.ID = "chkGuardian"
@@ -1196,7 +1196,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlchkDrRoom() As HtmlInputCheckBox
         Dim ctrl As HtmlInputCheckBox = New HtmlInputCheckBox()
-        Me.chkDrRoom = ctrl
+        MyBase.chkDrRoom = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "checkbox")
         ctrl.ID = "chkDrRoom"
@@ -1208,7 +1208,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlchkSpeciality() As HtmlInputCheckBox
         Dim ctrl As HtmlInputCheckBox = New HtmlInputCheckBox()
-        Me.chkSpeciality = ctrl
+        MyBase.chkSpeciality = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "checkbox")
         ctrl.ID = "chkSpeciality"
@@ -1219,7 +1219,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlchkOrganisation() As HtmlInputCheckBox
         Dim ctrl As HtmlInputCheckBox = New HtmlInputCheckBox()
-        Me.chkOrganisation = ctrl
+        MyBase.chkOrganisation = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "checkbox")
         ctrl.ID = "chkOrganisation"
@@ -1230,7 +1230,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlchkRefHospital() As HtmlInputCheckBox
         Dim ctrl As HtmlInputCheckBox = New HtmlInputCheckBox()
-        Me.chkRefHospital = ctrl
+        MyBase.chkRefHospital = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "checkbox")
         ctrl.ID = "chkRefHospital"
@@ -1242,7 +1242,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlchkRefDoctor() As HtmlInputCheckBox
         Dim ctrl As HtmlInputCheckBox = New HtmlInputCheckBox()
-        Me.chkRefDoctor = ctrl
+        MyBase.chkRefDoctor = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "checkbox")
         ctrl.ID = "chkRefDoctor"
@@ -1254,7 +1254,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlbtnOK() As HtmlButton
         Dim ctrl As HtmlButton = New HtmlButton()
-        Me.btnOK = ctrl
+        MyBase.btnOK = ctrl
         ctrl.ID = "btnOK"
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "NewButton")
         ' This is a submit button inside the UpdatePanel's content, so pressing OK posts back
@@ -1269,7 +1269,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlbtndivok() As HtmlGenericControl
         Dim ctrl As HtmlGenericControl = New HtmlGenericControl("ul")
-        Me.btndivok = ctrl
+        MyBase.btndivok = ctrl
         ctrl.TemplateControl = Me
         ctrl.ID = "btndivok"
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "ftr_btn")
@@ -1417,7 +1417,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlUpdatePanel1() As UpdatePanel
         Dim ctrl As UpdatePanel = New UpdatePanel()
-        Me.UpdatePanel1 = ctrl
+        MyBase.UpdatePanel1 = ctrl
         ' Content is instantiated from the template into the panel, so the controls built by
         ' control3 belong to the panel and are refreshed with it.
         ctrl.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControl__control3))
@@ -1429,7 +1429,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlbtnViewColumn() As HtmlInputButton
         Dim ctrl As HtmlInputButton = New HtmlInputButton()
-        Me.btnViewColumn = ctrl
+        MyBase.btnViewColumn = ctrl
         ' Type "button" means this input does not submit the form on its own. Any action comes
         ' from script.
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "button")
@@ -1443,7 +1443,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlbtnExportExcel() As HtmlInputButton
         Dim ctrl As HtmlInputButton = New HtmlInputButton()
-        Me.btnExportExcel = ctrl
+        MyBase.btnExportExcel = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "button")
         ctrl.ID = "btnExportExcel"
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "NewButton")
@@ -1457,7 +1457,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlimgViewSearch() As HtmlInputButton
         Dim ctrl As HtmlInputButton = New HtmlInputButton()
-        Me.imgViewSearch = ctrl
+        MyBase.imgViewSearch = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "button")
         ctrl.ID = "imgViewSearch"
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "NewButton")
@@ -1471,7 +1471,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlbtnDiv() As HtmlGenericControl
         Dim ctrl As HtmlGenericControl = New HtmlGenericControl("ul")
-        Me.btnDiv = ctrl
+        MyBase.btnDiv = ctrl
         ctrl.ID = "btnDiv"
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "ftr_btn")
         ' The footer bar holds the column, export and back buttons. It sits outside the
@@ -1494,7 +1494,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControldivdemmy() As HtmlGenericControl
         Dim ctrl As HtmlGenericControl = New HtmlGenericControl("div")
-        Me.divdemmy = ctrl
+        MyBase.divdemmy = ctrl
         ctrl.ID = "divdemmy"
         ' display:none only hides the bar in the browser. Unlike Visible = False, the markup is
         ' still sent and script can show it.
@@ -1976,7 +1976,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlgrddummypsearch() As GridView
         Dim ctrl As GridView = New GridView()
-        Me.grddummypsearch = ctrl
+        MyBase.grddummypsearch = ctrl
         ctrl.ApplyStyleSheetSkin(Me)
         ctrl.ID = "grddummypsearch"
         ctrl.CssClass = "CommonTable dataTable"
@@ -2004,7 +2004,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControlfrmPatientSearch() As HtmlForm
         Dim ctrl As HtmlForm = New HtmlForm()
-        Me.frmPatientSearch = ctrl
+        MyBase.frmPatientSearch = ctrl
         ctrl.ID = "frmPatientSearch"
         Dim parser As IParserAccessor = ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    "))
