@@ -7,13 +7,11 @@ Namespace Cylaza.Mediware.CAS.Core
         ''' </summary>
         Public Function PatientNumberConvert(ByVal patientNumber As String) As String
             Dim settings = New SettingsBLL().GetHospitalSettings()
+            Dim prefix As String = settings.PatientNumberPrefix.ToUpper()
             Dim typed As String = patientNumber.Trim().ToUpper()
-            Dim serial As String = typed
-            If serial.StartsWith(settings.PatientNumberPrefix.ToUpper()) Then
-                serial = serial.Substring(settings.PatientNumberPrefix.Length)
-            End If
+            Dim serial As String = If(typed.StartsWith(prefix), typed.Substring(prefix.Length), typed)
             If serial.Length = 0 OrElse Not serial.All(AddressOf Char.IsDigit) Then Return typed
-            Return settings.PatientNumberPrefix.ToUpper() & serial.PadLeft(settings.PatientNumberDigits, "0"c)
+            Return prefix & serial.PadLeft(settings.PatientNumberDigits, "0"c)
         End Function
     End Class
 End Namespace
