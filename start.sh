@@ -28,8 +28,9 @@ fi
 dotnet build src/App.vbproj -nologo -v quiet
 
 mkdir -p .run
+# Stops the site started before, from this checkout or another.
 pkill -f fastcgi-mono-server4 || true
-[ -f .run/nginx.pid ] && nginx -p "$root/" -c nginx.conf -s stop 2>/dev/null || true
+pkill -f "master process nginx -p .* -c nginx.conf" || true
 sleep 1
 nohup fastcgi-mono-server4 /applications=/:"$root/src" /socket=tcp:127.0.0.1:9000 >.run/fastcgi.log 2>&1 &
 nginx -p "$root/" -c nginx.conf
