@@ -61,7 +61,7 @@ Partial Class FrontDesk_Default
         Dim todat As DateTime
 
         result = _genFun.ConvertToDate(txtFrmVisit.Value, fromdate, "dd/MM/yyyy")
-        result = _genFun.ConvertToDate(txtToVisit.Value, todat, "dd/MM/yyyy")
+        result = _genFun.ConvertToDate(txtToVisit.Value, todat, "dd/MM/yyyy") And result
 
         doctorid = cmbDoctor.Value
 
@@ -136,7 +136,7 @@ Partial Class FrontDesk_Default
                 sql = sql.Substring(0, sql.Length - 3)
             End If
 
-            If (fromdate.Date.ToString() = "" And todat.Date.ToString() = "") Then
+            If Not result Then
                 SearchListDiv.Visible = True
                 btnDiv.Visible = False
                 _genFun.RunScript(Me, "ShowError('Warning','Give atleast from date and to date criteria');", False)
@@ -489,6 +489,7 @@ Partial Class FrontDesk_Default
             Response.Output.Write(sw.ToString())
             Response.Flush()
             Response.End()
+        Catch ex As Threading.ThreadAbortException
         Catch ex As Exception
 
             _genFun.AddToLogFile("Method : " & GetCurrentMethod.Name & " , Exception: " & ex.Message & " Exception Path : " & Current.Request.RawUrl, ex, "", "")
