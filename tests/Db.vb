@@ -20,17 +20,12 @@ Friend Module Db
         End Using
     End Sub
 
-    Public Function VisitDate(ByVal tag As Integer, ByVal day As Integer) As Date
-        Return New Date(2000 + tag, 1, day)
-    End Function
-
     ''' <summary>
     ''' Removes the tag's rows, then adds one row to every filter list (codes T{tag}A, names
     ''' "{kind} {tag}"), a doctor T{tag}D and, for each day given, a patient OP{tag}{0001…} with a
     ''' new visit to that doctor on that day of January, referred by the list's hospital and doctor.
-    ''' Returns the patient numbers.
     ''' </summary>
-    Public Function Seed(ByVal tag As Integer, ByVal ParamArray days() As Integer) As String()
+    Public Sub Seed(ByVal tag As Integer, ByVal ParamArray days() As Integer)
         Dim code As String = "T" & tag & "A"
         Exec("DELETE FROM visitdetl WHERE pt_no LIKE @p0", "OP" & tag & "%")
         Exec("DELETE FROM patient WHERE pt_no LIKE @p0", "OP" & tag & "%")
@@ -46,14 +41,11 @@ Friend Module Db
         Exec("INSERT INTO refhospital VALUES (@p0, @p1)", code, "RefHospital " & tag)
         Exec("INSERT INTO refdoctor VALUES (@p0, @p1, @p0)", code, "RefDoctor " & tag)
         Exec("INSERT INTO doctor VALUES (@p0, @p1, @p2, @p3)", "T" & tag & "D", "Doctor " & tag, code, "Room " & tag)
-        Dim patients As New List(Of String)
         For i As Integer = 0 To days.Length - 1
             Dim ptNo As String = "OP" & tag & (i + 1).ToString("0000")
             Exec("INSERT INTO patient VALUES (@p0, @p1, @p2, 'Female', @p3, @p1, '0401' || @p4, '0999' || @p4, @p2 || '@example.org', 'E' || @p4," &
-                 " @p1, @p1, 'POL' || @p4, @p5, 'Insurer', 'Guardian')", ptNo, code, "PATIENT " & tag & " " & (i + 1), New Date(1980, 5, 1), ptNo, VisitDate(tag, 1))
-            Exec("INSERT INTO visitdetl VALUES (@p0, @p1, @p2, '10:30', @p3, 'N', 'Direct', @p4, @p4)", ptNo, "T" & tag & "D", VisitDate(tag, days(i)), i + 1, code)
-            patients.Add(ptNo)
+                 " @p1, @p1, 'POL' || @p4, @p5, 'Insurer', 'Guardian')", ptNo, code, "PATIENT " & tag & " " & (i + 1), New Date(1980, 5, 1), ptNo, New Date(2000 + tag, 1, 1))
+            Exec("INSERT INTO visitdetl VALUES (@p0, @p1, @p2, '10:30', @p3, 'N', 'Direct', @p4, @p4)", ptNo, "T" & tag & "D", New Date(2000 + tag, 1, days(i)), i + 1, code)
         Next
-        Return patients.ToArray()
-    End Function
+    End Sub
 End Module
