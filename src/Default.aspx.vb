@@ -55,7 +55,6 @@ Partial Class FrontDesk_Default
         Dim doctorid As String = ""
         Dim sql As String = ""
         Dim dtSearchResult As DataTable = New DataTable
-        Dim patientBo As New PatientBLL
         Dim result As Boolean
         Dim fromdate As DateTime
         Dim todat As DateTime
@@ -148,9 +147,6 @@ Partial Class FrontDesk_Default
             End If
 
 
-            Dim colPatientID As New DataColumn
-
-            settingsDto = settingbo.GetHospitalSettings()
             dtSearchResult = opbo.GetOutPatientFDList(fromdate, todat, sql, doctorid)
             If IsNothing(dtSearchResult) Then
                 grdPatients.DataSource = Nothing
