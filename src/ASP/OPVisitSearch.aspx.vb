@@ -524,7 +524,6 @@ Partial Public Class frontdesk_opvisitsearch_aspx
 
     Public Sub __DataBinding__control15(ByVal sender As Object, ByVal e As EventArgs)
         Dim target As Label = CType(sender, Label)
-        Dim container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
         ' Dots are stripped from the alias and a single ". " is added back. "Mr." and "Ravi"
         ' become "Mr. Ravi". A DBNull alias turns into "" through ToString, which gives ". Ravi".
         target.Text = Convert.ToString(Me.Eval("sac_alias").ToString().Replace(".", "") & ". " & Me.Eval("PatientName"), CultureInfo.CurrentCulture)
@@ -582,7 +581,6 @@ Partial Public Class frontdesk_opvisitsearch_aspx
 
     Public Sub __DataBinding__control21(ByVal sender As Object, ByVal e As EventArgs)
         Dim target As Label = CType(sender, Label)
-        Dim container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
         ' VB string concatenation treats a DBNull doctor name as empty, so a missing name renders
         ' as just "Dr. ".
         target.Text = Convert.ToString("Dr. " & Me.Eval("doctorname"), CultureInfo.CurrentCulture)
@@ -660,7 +658,6 @@ Partial Public Class frontdesk_opvisitsearch_aspx
 
     Public Sub __DataBinding__control29(ByVal sender As Object, ByVal e As EventArgs)
         Dim target As Label = CType(sender, Label)
-        Dim container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
         ' The label shows pfromdate converted with the current culture. A DBNull value becomes an
         ' empty string.
         target.Text = Convert.ToString(Me.Eval("pfromdate"), CultureInfo.CurrentCulture)
@@ -1594,7 +1591,6 @@ Partial Public Class frontdesk_opvisitsearch_aspx
 
     Public Sub __DataBinding__control62(ByVal sender As Object, ByVal e As EventArgs)
         Dim target As Label = CType(sender, Label)
-        Dim container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
         target.Text = Convert.ToString("Dr. " & Me.Eval("doctorname"), CultureInfo.CurrentCulture)
     End Sub
 
@@ -1650,7 +1646,6 @@ Partial Public Class frontdesk_opvisitsearch_aspx
 
     Public Sub __DataBinding__control68(ByVal sender As Object, ByVal e As EventArgs)
         Dim target As Label = CType(sender, Label)
-        Dim container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
         target.Text = Convert.ToString(Me.Eval("sac_alias").ToString().Replace(".", "") & ". " & Me.Eval("PatientName"), CultureInfo.CurrentCulture)
     End Sub
 
@@ -1726,7 +1721,6 @@ Partial Public Class frontdesk_opvisitsearch_aspx
 
     Public Sub __DataBinding__control76(ByVal sender As Object, ByVal e As EventArgs)
         Dim target As Label = CType(sender, Label)
-        Dim container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
         target.Text = Convert.ToString(Me.Eval("pfromdate"), CultureInfo.CurrentCulture)
     End Sub
 
@@ -2041,7 +2035,7 @@ Partial Public Class frontdesk_opvisitsearch_aspx
     Private Sub __BuildControlTree(ByVal __ctrl As frontdesk_opvisitsearch_aspx)
         __ctrl.Title = ""
         ' Event validation is off for this page, so posted values are not checked against what the
-        ' server rendered. The selects here get no options on the server side.
+        ' server rendered.
         __ctrl.EnableEventValidation = False
         ' Culture is initialised before any control is built. The binding handlers that use
         ' CurrentCulture therefore see the culture chosen here.
