@@ -50,8 +50,6 @@ Partial Class FrontDesk_Default
     End Sub
     Private Sub OpPatientSearch()
         Dim opbo As New OutPatientBLL
-        Dim settingbo As New SettingsBLL
-        Dim settingsDto As New HospitalSettingsDto
         Dim doctorid As String = ""
         Dim sql As String = ""
         Dim dtSearchResult As DataTable = New DataTable
@@ -65,7 +63,6 @@ Partial Class FrontDesk_Default
         doctorid = cmbDoctor.Value
 
         Try
-            settingsDto = settingbo.GetHospitalSettings()
             If txtPatientID.Value.Trim.Length > 0 Then
 
                 Dim ptNumberBO As New PatientBLL
